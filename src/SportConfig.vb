@@ -47,6 +47,7 @@ Public Class SportConfig
     Public Sub SetData()
         ' Each byte must be a valid position in its list.
         CBBaud.SelectedIndex = gArrData(3)
+        CBDataBit.SelectedIndex = gArrData(0)
         CBStopBit.SelectedIndex = gArrData(1)
         CBCheckBit.SelectedIndex = gArrData(2)
     End Sub
