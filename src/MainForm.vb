@@ -208,7 +208,9 @@ Public Class MainForm
                 End If
             End If
         Catch ex As Exception
-
+            ' A reply that fails while DisMsg shows it, e.g. a timeout below NUDOverTicks' minimum, is
+            ' reported on the UI thread, since DisMsg has already stopped TimerOver.
+            If Me.IsHandleCreated Then Me.BeginInvoke(New MethodInvoker(Sub() TBMsg.Text &= "处理返回数据出错:" & ex.GetBaseException().Message & vbCrLf))
         End Try
     End Sub
     Private Sub DisMsg(ByVal MyArray() As Byte)
