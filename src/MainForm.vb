@@ -140,7 +140,7 @@ Public Class MainForm
         Sp1.DiscardInBuffer()        '丢弃已经收到的原数据
         ' 38 bytes are three header bytes, the 34 configuration bytes and one checksum byte.
         ReceiveLength = 38
-        Sp1.ReceivedBytesThreshold = 38
+        Sp1.ReceivedBytesThreshold = ReceiveLength
         '超时还没发完，主动丢弃缓冲区
         Sp1.Write(Obj.SendByte, 0, Obj.SendByte(0))
         TimerOver.Enabled = True
@@ -239,8 +239,8 @@ Public Class MainForm
                     TBMsg.Text &= "扫描到 485集线器 ID=" & vbCrLf & HexArrToStr(ArrData, 12)
                 ElseIf SerialCommandType = &HF5 Then
 
-                    ReDim ArrConfig(33)
-                    Array.Copy(MyArray, 3, ArrConfig, 0, 34)
+                    ReDim ArrConfig(configDATA_BUFF_SIZE - 1)
+                    Array.Copy(MyArray, 3, ArrConfig, 0, configDATA_BUFF_SIZE)
                     ' Reverses the GetConfigData mapping, so port n reads bytes (n - 1) * 4 to (n
                     ' - 1) * 4 + 3.
                     For Each sc As SportConfig In GBSport.Controls
@@ -257,10 +257,10 @@ Public Class MainForm
                     TBMsg.Text &= "读取配置成功"
                 ElseIf SerialCommandType = &HF4 Then
                     '比较签署和写入的是否相同
-                    Dim cfg33(33) As Byte
+                    Dim cfg33(configDATA_BUFF_SIZE - 1) As Byte
                     ' The hub's echoed configuration starts after the three header bytes and must
                     ' match what was just written.
-                    Array.Copy(MyArray, 3, cfg33, 0, 34)
+                    Array.Copy(MyArray, 3, cfg33, 0, configDATA_BUFF_SIZE)
                     If IsArrayEquals(cfg33, Hub485ConfigData) Then
                         TBMsg.Text &= "写配置成功"
                     Else
