@@ -257,11 +257,11 @@ Public Class MainForm
                     TBMsg.Text &= "读取配置成功"
                 ElseIf SerialCommandType = &HF4 Then
                     '比较签署和写入的是否相同
-                    Dim cfg33(configDATA_BUFF_SIZE - 1) As Byte
+                    Dim ArrEcho(configDATA_BUFF_SIZE - 1) As Byte
                     ' The hub's echoed configuration starts after the three header bytes and must
                     ' match what was just written.
-                    Array.Copy(MyArray, 3, cfg33, 0, configDATA_BUFF_SIZE)
-                    If IsArrayEquals(cfg33, Hub485ConfigData) Then
+                    Array.Copy(MyArray, 3, ArrEcho, 0, configDATA_BUFF_SIZE)
+                    If IsArrayEquals(ArrEcho, Hub485ConfigData) Then
                         TBMsg.Text &= "写配置成功"
                     Else
                         TBMsg.Text &= "写配置失败"
